@@ -4,6 +4,7 @@ Module Module1
     ''' ShowDialog returns only when Form2 closes, and the program ends after that.
     ''' </summary>
     Public Sub main()
+        Share = True
         Dim f As New Form2
         f.ShowDialog()
     End Sub

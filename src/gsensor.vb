@@ -71,14 +71,14 @@ Module gsensor
         a = bild.Width / 2
         gx.DrawImage(img2, New Rectangle(0, 0, img2.Width, img2.Height), 0, 0, img2.Width, img2.Height, GraphicsUnit.Pixel, ia)
         gx.DrawImage(bild, New Rectangle(x, y, bild.Width, bild.Height), 0, 0, bild.Width, bild.Height, GraphicsUnit.Pixel, iax)
-        gx.DrawLine(stift, (img.Width / 2) - (a / v), 1 / v, (img.Width / 2) - (a / v), img2.Height)
-        gx.DrawLine(stift, (img.Width / 2) + (a / v), 1 / v, (img.Width / 2) + (a / v), img2.Height)
+        gx.DrawLine(stift, CInt((img.Width / 2) - (a / v)), CInt(1 / v), CInt((img.Width / 2) - (a / v)), img2.Height)
+        gx.DrawLine(stift, CInt((img.Width / 2) + (a / v)), CInt(1 / v), CInt((img.Width / 2) + (a / v)), img2.Height)
         gx.DrawString(grad & "°", schrift, farbe, img.Width - 40 / v, 10 / v)
         ' Int rounds down, so "0.7" gives 0 and shows the level mark, while "-0.3" gives -1 and
         ' does not.
         If Int(grad) = 0 Then
-            gx.FillEllipse(farbe3, 8 / v, 18 / v, 8 / v, 8 / v)
-            gx.DrawRectangle(stift2, (img.Width / 2) - (a / v), 1 / v, bild.Width, img.Height - 4 / v)
+            gx.FillEllipse(farbe3, CInt(8 / v), CInt(18 / v), CInt(8 / v), CInt(8 / v))
+            gx.DrawRectangle(stift2, CInt((img.Width / 2) - (a / v)), CInt(1 / v), bild.Width, CInt(img.Height - 4 / v))
         End If
     End Sub
 
