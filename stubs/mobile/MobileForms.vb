@@ -28,6 +28,8 @@ Namespace Microsoft.WindowsMobile.Forms
             If String.IsNullOrEmpty(still) OrElse Not IO.File.Exists(still) Then Return DialogResult.Cancel
             Using sucher As New Form, bild As New PictureBox, uhr As New Timer
                 sucher.Text = "Camera"
+                sucher.StartPosition = FormStartPosition.Manual
+                sucher.Bounds = Screen.PrimaryScreen.WorkingArea
                 bild.Dock = DockStyle.Fill
                 bild.SizeMode = PictureBoxSizeMode.Zoom
                 bild.ImageLocation = still
