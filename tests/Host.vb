@@ -25,6 +25,8 @@ Public MustInherit Class Host
         sx = False
         ky = 0
         c2 = False
+        n = 0
+        Array.Clear(dy, 0, dy.Length)
         Tilt(0, 0)
         Environment.SetEnvironmentVariable("GSENSOR_FILE", Sensor)
     End Sub
@@ -87,9 +89,13 @@ Public MustInherit Class Host
         End While
     End Sub
 
-    Public Shared Function Heard() As Long
+    ''' <summary>
+    ''' True when a sound has been played since the speaker's file was last removed: ALSA's file
+    ''' device makes it anew each time a player opens it.
+    ''' </summary>
+    Public Shared Function Heard() As Boolean
         Wait(500)
-        Return If(File.Exists(Speaker), New FileInfo(Speaker).Length, 0)
+        Return File.Exists(Speaker)
     End Function
 
     ''' <summary>
