@@ -8,6 +8,7 @@ Public Class LevelTests
                        bar = CType(f, Form2).PictureBox3.Image.Size
                        CType(f, Form2).MenuItem1.PerformClick()
                    End Sub)
+        Share = False
         Module1.main()
         Assert.Equal({"Demo...", "Photo Bubble Level"}, Seen)
         Assert.Equal(If(vga(), New Size(240, 48), New Size(120, 24)), bar)
