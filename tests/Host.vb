@@ -17,8 +17,10 @@ Public MustInherit Class Host
     Protected Sub New()
         Keep(Registry.LocalMachine, "Software\Telvotra", "21")
         Keep(Registry.ClassesRoot, Clsid, "21")
+        ' The settings start as on a new phone.
         For Each name In {"r2", "ky", "c2"}
             Keep(Registry.CurrentUser, "Software\Telvotra\foto wasserwaage.exe", name)
+            Registry.CurrentUser.CreateSubKey("Software\Telvotra\foto wasserwaage.exe").DeleteValue(name, False)
         Next
         Share = True
         r2 = False
