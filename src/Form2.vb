@@ -80,6 +80,8 @@ Public Class Form2
         blank.Close()
         ' An empty name leaves the current thumbnail and temp.jpg unchanged.
         If dialog3.FileName <> "" Then
+            ' The old thumbnail is freed first, as it may have been loaded from temp.jpg and hold it.
+            If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
             PictureBox1.Image = New Bitmap(dialog3.FileName)
             PictureBox1.Image.Save(cerun501.Pfad & "temp.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
         End If
@@ -88,6 +90,7 @@ Public Class Form2
     End Sub
 
     Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
+        gsensor.HTCSensorClose(gsensor.hwnd)
         Close()
     End Sub
 
@@ -115,9 +118,9 @@ Public Class Form2
         ' Averaged tilt over the gain t gives degrees, rounded to whole numbers. With d = 248 and
         ' t = 496, Asin(0.5) gives 30.
         Dim a As Object = FormatNumber(Math.Asin(d / gsensor.t) * 180 / Math.PI, 0, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-        ' When d is 0, the bubble sits centred on the bar image. Positions are divided by v so
-        ' they match the image scale chosen in Load.
-        gsensor.wasser1(CInt((d + (gsensor.img.Width / 2 - PictureBox5.Image.Width / 2)) / gsensor.v), 6 / gsensor.v, a, PictureBox5, gsensor.gx1)
+        ' When d is 0, the bubble sits centred on the bar image. The tilt is divided by v so it
+        ' matches the image scale chosen in Load.
+        gsensor.wasser1(CInt(d / gsensor.v + (gsensor.img.Width / 2 - PictureBox5.Image.Width / 2)), 6 / gsensor.v, a, PictureBox5, gsensor.gx1)
 
         If cerun501.r2 And a = 0 And cerun501.sx = False Then
             gsensor.piep()

@@ -80,6 +80,14 @@ Module gsensor
             gx.FillEllipse(farbe3, CInt(8 / v), CInt(18 / v), CInt(8 / v), CInt(8 / v))
             gx.DrawRectangle(stift2, CInt((img.Width / 2) - (a / v)), CInt(1 / v), bild.Width, CInt(img.Height - 4 / v))
         End If
+        stift.Dispose()
+        stift2.Dispose()
+        farbe.Dispose()
+        farbe2.Dispose()
+        farbe3.Dispose()
+        schrift.Dispose()
+        ia.Dispose()
+        iax.Dispose()
     End Sub
 
     Public Sub piep()

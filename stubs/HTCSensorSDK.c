@@ -11,6 +11,8 @@ typedef struct {
 
 int HTCSensorOpen(int sensor) { return 1; }
 
+void HTCSensorClose(int handle) { }
+
 int HTCSensorGetDataOutput(int handle, SENSORDATA *data)
 {
     const char *name = getenv("GSENSOR_FILE");

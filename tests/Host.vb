@@ -128,6 +128,6 @@ Public MustInherit Class Host
 
     ''' <summary>Where Timer1_Tick puts the bubble for an averaged, sign-flipped tilt d.</summary>
     Public Shared Function Place(f As Form2, d As Integer) As Integer
-        Return CInt((d + (img.Width / 2 - f.PictureBox5.Image.Width / 2)) / v)
+        Return CInt(d / v + (img.Width / 2 - f.PictureBox5.Image.Width / 2))
     End Function
 End Class

@@ -29,5 +29,13 @@ Public Class LevelTests
         Tilt(0, 0)
         Wait(1500)
         Assert.True(Shows(f, "0", Place(f, 0)))
+        ' As on a screen smaller than VGA: the designer's images at half scale.
+        Dim klein As New Form2
+        f.PictureBox3.Image = klein.PictureBox3.Image
+        f.PictureBox5.Image = klein.PictureBox5.Image
+        v = 2
+        f.display()
+        Wait(1500)
+        Assert.Equal((f.PictureBox3.Image.Width - f.PictureBox5.Image.Width) \ 2, BubbleAt(f))
     End Sub
 End Class
