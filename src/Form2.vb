@@ -69,20 +69,20 @@ Public Class Form2
         ' The timer is stopped so no ticks draw while the modal camera dialog is open.
         Timer1.Enabled = False
 
-        Dim dialog3 As CameraCaptureDialog
-        Dim blank As Form1
-        blank = New Form1
-        blank.Show()
-        dialog3 = New CameraCaptureDialog()
-        dialog3.Mode = CameraCaptureMode.Still
-        dialog3.StillQuality = CameraCaptureStillQuality.High
-        dialog3.ShowDialog()
-        blank.Close()
+        Dim cameraDialog As CameraCaptureDialog
+        Dim levelOverlay As Form1
+        levelOverlay = New Form1
+        levelOverlay.Show()
+        cameraDialog = New CameraCaptureDialog()
+        cameraDialog.Mode = CameraCaptureMode.Still
+        cameraDialog.StillQuality = CameraCaptureStillQuality.High
+        cameraDialog.ShowDialog()
+        levelOverlay.Close()
         ' An empty name leaves the current thumbnail and temp.jpg unchanged.
-        If dialog3.FileName <> "" Then
+        If cameraDialog.FileName <> "" Then
             ' The old thumbnail is freed first, as it may have been loaded from temp.jpg and hold it.
             If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
-            PictureBox1.Image = New Bitmap(dialog3.FileName)
+            PictureBox1.Image = New Bitmap(cameraDialog.FileName)
             PictureBox1.Image.Save(cerun501.Pfad & "temp.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
         End If
         GC.Collect()
@@ -117,7 +117,7 @@ Public Class Form2
         d = d / 10 * -1
         ' Averaged tilt over the gain t gives degrees, rounded to whole numbers. With d = 248 and
         ' t = 496, Asin(0.5) gives 30.
-        Dim a As Object = FormatNumber(Math.Asin(d / gsensor.t) * 180 / Math.PI, 0, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+        Dim a As Object = FormatNumber(Math.Asin(d / gsensor.t) * 180 / Math.PI, 0)
         ' When d is 0, the bubble sits centred on the bar image. The tilt is divided by v so it
         ' matches the image scale chosen in Load.
         gsensor.wasser1(CInt(d / gsensor.v + (gsensor.img.Width / 2 - PictureBox5.Image.Width / 2)), 6 / gsensor.v, a, PictureBox5, gsensor.gx1)
