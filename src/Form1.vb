@@ -59,28 +59,27 @@ Public Class Form1
         dy(n) = sensorWerte.TiltY + ky
 
 
-        Dim x2, x3, f, x4
+        Dim tilt, angle, f
         For f = 1 To 10
-            x2 += dy(f)
+            tilt += dy(f)
         Next
 
         If c2 Then t = 496 Else t = 998
-        x2 /= 10
-        x2 *= -1
-        x4 = 5
+        tilt /= 10
+        tilt *= -1
         ' Tilt is averaged, negated, divided by the full-scale value t, then Asin gives degrees.
-        ' Example: x2 = 499 with t = 998 gives Asin(0.5) = 30.
-        x3 = FormatNumber(Math.Asin(CType(x2 / t, Double)) * 180 / Math.PI, 0)
+        ' Example: tilt = 499 with t = 998 gives Asin(0.5) = 30.
+        angle = FormatNumber(Math.Asin(tilt / t) * 180 / Math.PI, 0)
 
         ' Half the bar width minus half the bubble width centres the bubble when the average tilt
         ' is zero.
-        wasser1(CInt((x2 + (img.Width / 2 - PictureBox3.Image.Width / 2)) / v), (6 / v), CType(x3, String), PictureBox3, gx3)
+        wasser1(CInt((tilt + (img.Width / 2 - PictureBox3.Image.Width / 2)) / v), (6 / v), angle, PictureBox3, gx3)
 
 
-        If (r2 And x3 = 0 And sx = False) Then piep()
+        If (r2 And angle = 0 And sx = False) Then piep()
         ' Clearing sx after leaving level by a degree lets the beep sound again on the next return
         ' to zero.
-        If (x3 >= 1 Or x3 <= -1) Then sx = False
+        If (angle >= 1 Or angle <= -1) Then sx = False
 
         PictureBox1.Refresh()
 
