@@ -62,7 +62,6 @@ Module gsensor
         Dim stift As Pen = New Pen(Color.Black)
         Dim stift2 As Pen = New Pen(Color.Red)
         Dim farbe As SolidBrush = New SolidBrush(Color.Black)
-        Dim farbe2 As SolidBrush = New SolidBrush(Color.Red)
         Dim farbe3 As SolidBrush = New SolidBrush(Color.Red)
         Dim schrift As Font = New Font("Tahoma", 8, FontStyle.Regular)
         ' Sizes are divided by v. For example, v = 1 gives a 3-pixel pen and v = 3 gives a 1-pixel
@@ -83,7 +82,6 @@ Module gsensor
         stift.Dispose()
         stift2.Dispose()
         farbe.Dispose()
-        farbe2.Dispose()
         farbe3.Dispose()
         schrift.Dispose()
         ia.Dispose()
